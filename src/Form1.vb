@@ -138,19 +138,18 @@ Public Class Form1
                             If InStr(str(j), "FREQ=WEEKLY") <> 0 Then               '毎週は2
                                 matrix2(k, 1) = 2
                                 ' The RRULE text is cut to what follows "BYDAY=". The weekday list
-                                ' ends at the next ";", so for example "…BYDAY=MO,WE;…" gives
-                                ' "MO,WE". If no ";" follows on that line, Mid receives a length
-                                ' of -1 and throws, and the outer Catch handles it.
+                                ' ends at the next ";" or at the end of the line, so for example
+                                ' "…BYDAY=MO,WE;…" and "…BYDAY=MO,WE" both give "MO,WE".
                                 str(j) = Mid(str(j), InStr(str(j), "BYDAY=") + 6, 50)
-                                matrix2(k, 2) = Mid(str(j), 1, InStr(str(j), ";") - 1)
+                                matrix2(k, 2) = Mid(str(j), 1, InStr(str(j) & ";", ";") - 1)
                             End If
 
                             If InStr(str(j), "FREQ=MONTHLY") <> 0 Then             '毎月は3
                                 matrix2(k, 1) = 3
-                                ' The month day is taken from the fixed characters 39 and 40 of
-                                ' the RRULE line, so this works only when the line has exactly
-                                ' that layout.
-                                matrix2(k, 2) = Mid(str(j), 39, 2)        '繰り返し日を抽出
+                                ' The month day is what follows "BYMONTHDAY=", up to the next ";"
+                                ' or the end of the line, read as the weekday list is read.
+                                str(j) = Mid(str(j), InStr(str(j), "BYMONTHDAY=") + 11, 50)
+                                matrix2(k, 2) = Mid(str(j), 1, InStr(str(j) & ";", ";") - 1)        '繰り返し日を抽出
                             End If
 
                             If InStr(str(j), "FREQ=YEARLY") <> 0 Then             '毎年は4
@@ -354,9 +353,9 @@ Public Class Form1
 
             sr.Close()
 
-            ' k is the next free slot at this point. The number shown therefore includes all
-            ' repeat copies and is one more than the index of the last filled slot.
-            ToolStripStatusLabel2.Text = "正常に読み込み完了しました。イベント数は " & k & "です。"
+            ' k is the next free slot at this point and slots start at 1, so k - 1 entries were
+            ' read, all repeat copies included.
+            ToolStripStatusLabel2.Text = "正常に読み込み完了しました。イベント数は " & k - 1 & "です。"
 
             ' An empty offset box becomes 0 so that Integer.Parse does not throw. Any other text
             ' that is not a number still throws, and the outer Catch takes it.
@@ -366,11 +365,12 @@ Public Class Form1
             oy = Integer.Parse(Form3.TextBox1.Text)
 
 
-            For i = 0 To 100
+            For i = 0 To 99
 
-                ' First of two passes over day offsets 0 to 100. An entry whose stored hour is 15
+                ' First of two passes over day offsets 0 to 99. An entry whose stored hour is 15
                 ' or later moves to the following day, so it is written into row i+1 rather than
                 ' row i. Both passes compare against a yyyymmdd string built from the stored date.
+                ' Row 100 is the last row, so this pass stops at day 99.
                 Dt2 = dt1.AddDays(i)
                 month = Dt2.Month           '対象のデータを抽出
                 Dt2 = dt1.AddDays(i)
@@ -435,10 +435,10 @@ Public Class Form1
             Next i
 
             'イベント予定表のプリント(setting)
-            For j = 1 To 100
+            For j = 0 To 100
                 ' Exchange sort over columns 1 to count of each row, comparing as text.
-                ' Zero-padded times therefore end up in chronological order. Row 0 is not included
-                ' in this sort or in the widening below.
+                ' Zero-padded times therefore end up in chronological order. Row 0, this week's
+                ' Sunday, is included here and in the widening below.
                 For i = 1 To matrix(j, 0) Step 1
                     For p = 1 To matrix(j, 0) Step 1
                         If matrix(j, i) < matrix(j, p) Then  '前後を比べ、小さい方を置き換える
@@ -451,7 +451,7 @@ Public Class Form1
             Next j
 
             'イベント予定表のプリント(全角に)
-            For j = 1 To 100
+            For j = 0 To 100
                 For i = 1 To matrix(j, 0) Step 1
                     ' Widening runs after sorting, so the order above is based on the half-width
                     ' text.
@@ -987,13 +987,13 @@ Public Class Form1
         ' The header shows the month of the first shown day and the month 64 days later, which
         ' span the 63 days of the mini calendar.
         gra.DrawString(dt2.AddDays(plus).Month & "月～" & dt2.AddDays(1 * plus + 64).Month & "月", font1, Brushes.Black, 690 + ox, 480 + oy)   '今月～来月の表示
-        gra.DrawString("Sun", font6, Brushes.Red, 685 + ox, 495)
-        gra.DrawString("Mon", font6, Brushes.Black, 700 + ox, 495)
-        gra.DrawString("Tue", font6, Brushes.Black, 715 + ox, 495)
-        gra.DrawString("Wed", font6, Brushes.Black, 730 + ox, 495)
-        gra.DrawString("Thu", font6, Brushes.Black, 745 + ox, 495)
-        gra.DrawString("Fri", font6, Brushes.Black, 760 + ox, 495)
-        gra.DrawString("Sat", font6, Brushes.Blue, 775 + ox, 495)
+        gra.DrawString("Sun", font6, Brushes.Red, 685 + ox, 495 + oy)
+        gra.DrawString("Mon", font6, Brushes.Black, 700 + ox, 495 + oy)
+        gra.DrawString("Tue", font6, Brushes.Black, 715 + ox, 495 + oy)
+        gra.DrawString("Wed", font6, Brushes.Black, 730 + ox, 495 + oy)
+        gra.DrawString("Thu", font6, Brushes.Black, 745 + ox, 495 + oy)
+        gra.DrawString("Fri", font6, Brushes.Black, 760 + ox, 495 + oy)
+        gra.DrawString("Sat", font6, Brushes.Blue, 775 + ox, 495 + oy)
 
         '下段の日付と休日のプリント
         For i1 = 0 To 8
@@ -1227,10 +1227,9 @@ Public Class Form1
                 'iniファイルにＵＲＬを書く
                 Try
                     Dim sw As StreamWriter
-                    ' Only three lines are written here, so the two offset lines are missing from
-                    ' the file until the next print writes all five.
+                    ' The same five lines as the print writes, so the offsets are kept.
                     sw = New StreamWriter("gcalp.ini", False, Encoding.GetEncoding(932))
-                    sw.Write(TextBox1.Text & vbCrLf & TextBox2.Text & vbCrLf & keycode)
+                    sw.Write(TextBox1.Text & vbCrLf & TextBox2.Text & vbCrLf & keycode & vbCrLf & Form3.TextBox3.Text & vbCrLf & Form3.TextBox1.Text)
                     sw.Close()
                 Catch
                     MsgBox("gcalp.iniファイルが見つかりません")

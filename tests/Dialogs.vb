@@ -3,7 +3,7 @@ Imports System.Reflection
 ''' <summary>
 ''' Answers the modal windows that the program opens while a test runs: the input box gets Answer
 ''' and OK, every other dialog (message box, print dialog) is cancelled. The text of each message
-''' box is kept in Messages.
+''' box, or the title of any other dialog, is kept in Messages.
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable
@@ -20,7 +20,7 @@ Friend Class Dialogs
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If TypeOf f Is gcalp.Form1 OrElse TypeOf f Is gcalp.Form2 OrElse TypeOf f Is gcalp.Form3 Then Continue For
             Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(f)))
+            Messages.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
             If f.GetType() Is GetType(Form) Then
                 f.Controls.OfType(Of TextBox)().First().Text = Answer
                 f.DialogResult = DialogResult.OK
