@@ -68,13 +68,14 @@ Public Class Form1
         'カレンダーのイベントを這い出す
         ToolStripStatusLabel2.Text = "イベントのデータを読み込み中です。"
 
+        Dim sr As StreamReader = Nothing
         Try
 
             Dim WC As New WebClient()      'データを抽出するクラス
 
             'カレンダーのデータ取得
             Dim stream As Stream = WC.OpenRead(TextBox1.Text)           'アドレスに記載されたカレンダーのデータを読み込む
-            Dim sr As New StreamReader(stream)
+            sr = New StreamReader(stream)
 
             Dim Xday As Integer
             Dim Xmonth As Integer
@@ -122,10 +123,12 @@ Public Class Form1
                         End If
 
                         ' The prefix is 24 characters long, so the date is at 25 to 32 and hhmm at
-                        ' 34 to 37. The time is stored the same way as in the form above.
+                        ' 34 to 37. That time is already Tokyo time, so it is stored nine hours
+                        ' earlier, as UTC like the form above, because the passes below add nine.
                         If InStr(str(j), "DTSTART;TZID=Asia/Tokyo:") = 1 Then     '時間が書いてある場合
-                            gcal(k, 1, 0) = Mid(str(j), 25, 8)        'データ配列２１に開始年月日
-                            gcal(k, 1, 1) = Mid(str(j), 34, 4)           'データ配列２１に開始時間
+                            Dt2 = DateTime.ParseExact(Mid(str(j), 25, 8) & Mid(str(j), 34, 4), "yyyyMMddHHmm", Nothing).AddHours(-9)
+                            gcal(k, 1, 0) = Dt2.ToString("yyyyMMdd")        'データ配列２１に開始年月日
+                            gcal(k, 1, 1) = Dt2.ToString("HHmm")           'データ配列２１に開始時間
                         End If
 
                         ' Text from character 9 is taken as the name, which assumes the
@@ -460,6 +463,8 @@ Public Class Form1
             Next j
 
             '休日の表示
+            ' Holidays from an earlier print are cleared first, as the matrix rows are above.
+            ReDim holiday(100)
             If TextBox2.Text <> "" Then
 
                 Dim W3 As New WebClient()      'データを抽出するクラス
@@ -563,7 +568,8 @@ Public Class Form1
         Catch
 
             ' This Catch covers every step above, including parsing, sorting and the holiday feed,
-            ' not only the download.
+            ' not only the download. A feed that fails while it is read is closed here.
+            If sr IsNot Nothing Then sr.Close()
             MsgBox("無効なアドレスです。")
 
 
@@ -984,9 +990,9 @@ Public Class Form1
         s1 = 0
         r1 = ""
 
-        ' The header shows the month of the first shown day and the month 64 days later, which
-        ' span the 63 days of the mini calendar.
-        gra.DrawString(dt2.AddDays(plus).Month & "月～" & dt2.AddDays(1 * plus + 64).Month & "月", font1, Brushes.Black, 690 + ox, 480 + oy)   '今月～来月の表示
+        ' The header shows the month of the first shown day and the month 62 days later, the last
+        ' of the 63 days of the mini calendar.
+        gra.DrawString(dt2.AddDays(plus).Month & "月～" & dt2.AddDays(1 * plus + 62).Month & "月", font1, Brushes.Black, 690 + ox, 480 + oy)   '今月～来月の表示
         gra.DrawString("Sun", font6, Brushes.Red, 685 + ox, 495 + oy)
         gra.DrawString("Mon", font6, Brushes.Black, 700 + ox, 495 + oy)
         gra.DrawString("Tue", font6, Brushes.Black, 715 + ox, 495 + oy)
@@ -1102,6 +1108,9 @@ Public Class Form1
                 gra.DrawString(dt2.AddDays(6 + i1 * 7 + plus).Day, font4, Brushes.Black, 775 + ox, k + oy + s1)
             End If
         Next i1
+        For Each d As IDisposable In New IDisposable() {font1, font2, font3, font4, font6, font7, font8, font9, myPen1, myPen1_1, myPen2, myPen3, myPen4, myPen5, myPen6}
+            d.Dispose()
+        Next
         gra = Nothing
     End Sub
 

@@ -23,6 +23,7 @@ Public Class PrintTests
                 {"DTSTART:" & day(0) & "T050000Z", "SUMMARY:遅番"},
                 {"DTSTART:" & day(0) & "T000000Z", "SUMMARY:早番"},
                 {"DTSTART;VALUE=DATE:" & day(1), "SUMMARY:終日"},
+                {"DTSTART;TZID=Asia/Tokyo:" & day(3) & "T083000", "SUMMARY:東京"},
                 {"DTSTART:" & day(5) & "T160000Z", "SUMMARY:夜行"},
                 {"DTSTART:" & day(100) & "T160000Z", "SUMMARY:遠い先"},
                 {"DTSTART:20200107T020000Z", "RRULE:FREQ=WEEKLY;BYDAY=TU", "SUMMARY:週次"},
@@ -35,11 +36,12 @@ Public Class PrintTests
             form.カレンダーからデータを取り込みA4印刷PToolStripMenuItem.PerformClick()
 
             Assert.DoesNotContain("無効なアドレスです。", dialogs.Messages)
-            ' 5 single events, 1 + 12 weekly, 1 + 4 monthly and 1 + 2 yearly slots
-            Assert.Equal("正常に読み込み完了しました。イベント数は 26です。", form.ToolStripStatusLabel2.Text)
+            ' 6 single events, 1 + 12 weekly, 1 + 4 monthly and 1 + 2 yearly slots
+            Assert.Equal("正常に読み込み完了しました。イベント数は 27です。", form.ToolStripStatusLabel2.Text)
             Assert.Equal({"2", "０９：００　早番", "１４：００　遅番"}, {CStr(form.matrix(0, 0)), form.matrix(0, 1), form.matrix(0, 2)})
             Assert.Equal("終日", form.matrix(1, 1))
             Assert.Equal("１１：００　週次", form.matrix(2, 1))
+            Assert.Equal({"1", "０８：３０　東京"}, {CStr(form.matrix(3, 0)), form.matrix(3, 1)})
             Assert.Equal("１１：００　週次", form.matrix(9, 1))
             Assert.Equal("０１：００　夜行", form.matrix(6, 1))
             Assert.Equal("月次", form.matrix(10, 1))
