@@ -31,7 +31,8 @@ Public Class Form1
         ' gcal(k,2,0) is the name.
         Dim gcal(10000, 2, 1) As String                     '当月のイベントを抽出
         ' matrix2(k,1) holds the repeat kind (2 for weekly, 3 for monthly, 4 for yearly).
-        ' matrix2(k,2) holds the BYDAY list or the month day.
+        ' matrix2(k,2) holds the BYDAY list or the month day. matrix2(k,3) is 1 when a Tokyo-zone
+        ' start before 09:00 was stored on the day before.
         Dim matrix2(10000, 3) As Object                     '繰り返しの隔週
         Dim week As String
         Dim i As Integer
@@ -129,6 +130,7 @@ Public Class Form1
                             Dt2 = DateTime.ParseExact(Mid(str(j), 25, 8) & Mid(str(j), 34, 4), "yyyyMMddHHmm", Nothing).AddHours(-9)
                             gcal(k, 1, 0) = Dt2.ToString("yyyyMMdd")        'データ配列２１に開始年月日
                             gcal(k, 1, 1) = Dt2.ToString("HHmm")           'データ配列２１に開始時間
+                            If Dt2.Hour >= 15 Then matrix2(k, 3) = 1
                         End If
 
                         ' Text from character 9 is taken as the name, which assumes the
@@ -166,6 +168,7 @@ Public Class Form1
                     ' weekday offset from this week's Sunday, which covers 84 days. Each copy
                     ' takes its time and name from the slot just before it, so the chain keeps
                     ' copying the same event.
+                    q = k
                     If matrix2(k, 1) = 2 Then           '毎週の場合の処理
                         W = matrix2(k, 2)
                         If (InStr(W, "SU") <> 0) Then               '対象の週を判定
@@ -325,6 +328,15 @@ Public Class Form1
                         k = k + 1
                     End If
 
+                    ' Weekly and monthly copies take the rule's Tokyo day, so where the event's
+                    ' own date was stored a day earlier (matrix2(q,3)), so are its copies. A day
+                    ' that no month has stays as it is and is never matched.
+                    If matrix2(q, 3) = 1 Then
+                        For p = q + 1 To k
+                            If DateTime.TryParseExact(gcal(p, 1, 0), "yyyyMMdd", Nothing, Globalization.DateTimeStyles.None, Dt2) Then gcal(p, 1, 0) = Dt2.AddDays(-1).ToString("yyyyMMdd")
+                        Next p
+                    End If
+
                     'データ配列２を加工し予定表データを作成 (毎年）
                     If matrix2(k, 1) = 4 Then           '毎年の場合
                         '今年のデータがなければデータセット
@@ -368,12 +380,13 @@ Public Class Form1
             oy = Integer.Parse(Form3.TextBox1.Text)
 
 
-            For i = 0 To 99
+            For i = -1 To 99
 
-                ' First of two passes over day offsets 0 to 99. An entry whose stored hour is 15
+                ' First of two passes over day offsets -1 to 99. An entry whose stored hour is 15
                 ' or later moves to the following day, so it is written into row i+1 rather than
                 ' row i. Both passes compare against a yyyymmdd string built from the stored date.
-                ' Row 100 is the last row, so this pass stops at day 99.
+                ' Row 100 is the last row, so this pass stops at day 99, and Saturday's late
+                ' entries (day -1) go into row 0.
                 Dt2 = dt1.AddDays(i)
                 month = Dt2.Month           '対象のデータを抽出
                 Dt2 = dt1.AddDays(i)

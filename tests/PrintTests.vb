@@ -22,13 +22,16 @@ Public Class PrintTests
             File.WriteAllText("cal.ics", Ics(
                 {"DTSTART:" & day(0) & "T050000Z", "SUMMARY:遅番"},
                 {"DTSTART:" & day(0) & "T000000Z", "SUMMARY:早番"},
+                {"DTSTART:" & day(-1) & "T230000Z", "SUMMARY:朝一"},
                 {"DTSTART;VALUE=DATE:" & day(1), "SUMMARY:終日"},
                 {"DTSTART;TZID=Asia/Tokyo:" & day(3) & "T083000", "SUMMARY:東京"},
                 {"DTSTART:" & day(5) & "T160000Z", "SUMMARY:夜行"},
                 {"DTSTART:" & day(100) & "T160000Z", "SUMMARY:遠い先"},
                 {"DTSTART:20200107T020000Z", "RRULE:FREQ=WEEKLY;BYDAY=TU", "SUMMARY:週次"},
                 {"DTSTART;VALUE=DATE:20200101", "RRULE:FREQ=MONTHLY;BYMONTHDAY=" & sunday.AddDays(10).Day, "SUMMARY:月次"},
-                {"DTSTART;VALUE=DATE:2000" & day(12).Substring(4), "RRULE:FREQ=YEARLY", "SUMMARY:年次"}))
+                {"DTSTART;VALUE=DATE:2000" & day(12).Substring(4), "RRULE:FREQ=YEARLY", "SUMMARY:年次"},
+                {"DTSTART;TZID=Asia/Tokyo:20200102T080000", "RRULE:FREQ=WEEKLY;BYDAY=TH", "SUMMARY:朝会"},
+                {"DTSTART;TZID=Asia/Tokyo:20200101T070000", "RRULE:FREQ=MONTHLY;BYMONTHDAY=" & sunday.AddDays(17).Day, "SUMMARY:月例"}))
             File.WriteAllText("hol.ics", Ics({"DTSTART;VALUE=DATE:" & day(-1), "SUMMARY:前日"}, {"DTSTART;VALUE=DATE:" & day(4), "SUMMARY:祝日"}))
             form.TextBox1.Text = Path.Combine(dir, "cal.ics")
             form.TextBox2.Text = Path.Combine(dir, "hol.ics")
@@ -36,9 +39,9 @@ Public Class PrintTests
             form.カレンダーからデータを取り込みA4印刷PToolStripMenuItem.PerformClick()
 
             Assert.DoesNotContain("無効なアドレスです。", dialogs.Messages)
-            ' 6 single events, 1 + 12 weekly, 1 + 4 monthly and 1 + 2 yearly slots
-            Assert.Equal("正常に読み込み完了しました。イベント数は 27です。", form.ToolStripStatusLabel2.Text)
-            Assert.Equal({"2", "０９：００　早番", "１４：００　遅番"}, {CStr(form.matrix(0, 0)), form.matrix(0, 1), form.matrix(0, 2)})
+            ' 7 single events, 2 × (1 + 12) weekly, 2 × (1 + 4) monthly and 1 + 2 yearly slots
+            Assert.Equal("正常に読み込み完了しました。イベント数は 46です。", form.ToolStripStatusLabel2.Text)
+            Assert.Equal({"3", "０８：００　朝一", "０９：００　早番", "１４：００　遅番"}, {CStr(form.matrix(0, 0)), form.matrix(0, 1), form.matrix(0, 2), form.matrix(0, 3)})
             Assert.Equal("終日", form.matrix(1, 1))
             Assert.Equal("１１：００　週次", form.matrix(2, 1))
             Assert.Equal({"1", "０８：３０　東京"}, {CStr(form.matrix(3, 0)), form.matrix(3, 1)})
@@ -46,6 +49,7 @@ Public Class PrintTests
             Assert.Equal("０１：００　夜行", form.matrix(6, 1))
             Assert.Equal("月次", form.matrix(10, 1))
             Assert.Equal("年次", form.matrix(12, 1))
+            Assert.Equal({"０８：００　朝会", "０８：００　朝会", "０７：００　月例"}, {form.matrix(4, 1), form.matrix(11, 1), form.matrix(17, 1)})
             Assert.Equal("祝日", form.holiday(4))
             Assert.Null(form.holiday(3))
             Assert.Equal({Path.Combine(dir, "cal.ics"), Path.Combine(dir, "hol.ics"), "", "0", "0"}, File.ReadAllLines("gcalp.ini"))
