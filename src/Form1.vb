@@ -552,14 +552,14 @@ Public Class Form1
 
 
             'イベント予定表の印刷
-            Dim trackingDoc = New PrintDocument
+            Dim printDoc = New PrintDocument
             ' The page handler reads the class fields matrix, holiday, ox and oy, so these must
             ' already be filled before Print is called.
-            AddHandler trackingDoc.PrintPage, AddressOf PrintDocument1_PrintPage
-            Dim trackingDialog = New PrintDialog
-            trackingDialog.Document = trackingDoc
-            If (trackingDialog.ShowDialog = Windows.Forms.DialogResult.OK) Then
-                trackingDoc.Print()
+            AddHandler printDoc.PrintPage, AddressOf PrintDocument1_PrintPage
+            Dim printDlg = New PrintDialog
+            printDlg.Document = printDoc
+            If (printDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
+                printDoc.Print()
             End If
 
             'iniファイルにURLを書く
