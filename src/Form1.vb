@@ -408,7 +408,7 @@ Public Class Form1
                             ' 8. A fixed "0" prefix is therefore enough. For example, "1630" gives
                             ' 16+9-24 = 1 and is written as "01:30 " plus the event name.
                             matrix(i + 1, r) = "0" & Int(Mid(gcal(p, 1, 1), 1, 2)) + 9 - 24 & ":" & Mid(gcal(p, 1, 1), 3, 2) & " " & gcal(p, 2, 0) '24時間制から時間補正し、予定数を１つ増やす
-                            matrix(i + 1, 0) = CStr(r)                                 '予定数をデータセット
+                            matrix(i + 1, 0) = r                                 '予定数をデータセット
                         End If
                     End If
                 Next p

@@ -41,10 +41,10 @@ Public Class PrintTests
             Assert.DoesNotContain("無効なアドレスです。", dialogs.Messages)
             ' 7 single events, 2 × (1 + 12) weekly, 2 × (1 + 4) monthly and 1 + 2 yearly slots
             Assert.Equal("正常に読み込み完了しました。イベント数は 46です。", form.ToolStripStatusLabel2.Text)
-            Assert.Equal({"3", "０８：００　朝一", "０９：００　早番", "１４：００　遅番"}, {CStr(form.matrix(0, 0)), form.matrix(0, 1), form.matrix(0, 2), form.matrix(0, 3)})
+            Assert.Equal({"3", "０８：００　朝一", "０９：００　早番", "１４：００　遅番"}, {form.matrix(0, 0), form.matrix(0, 1), form.matrix(0, 2), form.matrix(0, 3)})
             Assert.Equal("終日", form.matrix(1, 1))
             Assert.Equal("１１：００　週次", form.matrix(2, 1))
-            Assert.Equal({"1", "０８：３０　東京"}, {CStr(form.matrix(3, 0)), form.matrix(3, 1)})
+            Assert.Equal({"1", "０８：３０　東京"}, {form.matrix(3, 0), form.matrix(3, 1)})
             Assert.Equal("１１：００　週次", form.matrix(9, 1))
             Assert.Equal("０１：００　夜行", form.matrix(6, 1))
             Assert.Equal("月次", form.matrix(10, 1))
